@@ -1,6 +1,6 @@
 ' Stand-in for OpenOffice, the office suite that the program drives through its automation
 ' bridge, which can't be had here (no COM on Mono). It holds only the members the program calls:
-' documents keep what is written into them, a cell range really sorts its rows, and what an office
+' cells keep what is written into them, a cell range really sorts its rows, and what an office
 ' window would show goes to standard output.
 
 <System.Runtime.InteropServices.ProgId("com.sun.star.ServiceManager")>
