@@ -1,6 +1,6 @@
 Public Class Form1
      
-#Region " btnCalcOpenOffice "
+#Region " Button1 "
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' MsgBox is modal, so the example starts only after the user dismisses the connection
         ' message.
